@@ -1,0 +1,10 @@
+Imports W10MPCL
+
+Namespace ModernUISettings
+Module Module_Public
+    ''' <summary>
+    ''' Shared program-wide and stays Nothing until some code assigns it.
+    ''' </summary>
+    Public MonitorInfo As EdidMonitor
+End Module
+End Namespace
