@@ -1,7 +1,7 @@
 Imports W10MPCL
 
 Namespace ModernUISettings
-Module Module_Tweaks
+Public Module Module_Tweaks
 
     ''' <summary>
     ''' Every property reads or writes the registry on each access and keeps no cached state. The
