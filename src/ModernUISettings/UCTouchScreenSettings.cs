@@ -49,7 +49,7 @@ namespace ModernUISettings
 		[AccessedThroughProperty("sbDisableTouch")]
 		private DevComponents.DotNetBar.Controls.SwitchButton _sbDisableTouch;
 
-		private App.RegistryModule.RegistrySettings registrySettings;
+		private Module_Tweaks.MyCLSWindowsStoreTweak registrySettings;
 
 		private string savedMessage;
 
@@ -240,7 +240,7 @@ namespace ModernUISettings
 			// Subscribed before InitializeComponent. savedMessage is set first so ApplyLanguage
 			// can overwrite it on Load.
 			Load += new EventHandler(UCTouchScreenSettings_Load);
-			registrySettings = new App.RegistryModule.RegistrySettings();
+			registrySettings = new Module_Tweaks.MyCLSWindowsStoreTweak();
 			string text = App.ResourceStrings.GetString(10176);
 			savedMessage = text;
 			InitializeComponent();
@@ -405,13 +405,13 @@ namespace ModernUISettings
 			// localized when shown.
 			ApplyLanguage();
 			lblFriction.ForeColor = System.Drawing.Color.DimGray;
-			App.RegistryModule.RegistrySettings settings = registrySettings;
+			Module_Tweaks.MyCLSWindowsStoreTweak settings = registrySettings;
 			// Setting the switch fires ValueChanged, so grbTouch is enabled or disabled to match
 			// the stored flag before the user sees the page.
-			sbDisableTouch.Value = settings.CurrentUserFlag;
+			sbDisableTouch.Value = settings.DisableTouch;
 			// NumericUpDown throws ArgumentOutOfRangeException if the stored level is outside 0 to
 			// 64.
-			nudFriction.Value = new decimal(settings.CurrentUserLevel);
+			nudFriction.Value = new decimal(settings.Friction);
 		}
 
 		private void ApplyLanguage()
@@ -437,13 +437,13 @@ namespace ModernUISettings
 
 		private void btxOK_Click(object sender, EventArgs e)
 		{
-			registrySettings.CurrentUserFlag = sbDisableTouch.Value;
+			registrySettings.DisableTouch = sbDisableTouch.Value;
 			// Controls report Enabled as false while any parent is disabled. When the switch has
 			// disabled grbTouch, this is false, so the friction level is not saved while touch is
 			// switched off.
 			if (nudFriction.Enabled)
 			{
-				registrySettings.CurrentUserLevel = Convert.ToInt32(nudFriction.Value);
+				registrySettings.Friction = Convert.ToInt32(nudFriction.Value);
 			}
 			MessageBox.Show(savedMessage, App.AppInfo.Title, MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
 		}
@@ -455,7 +455,7 @@ namespace ModernUISettings
 			nudFriction.Value = new decimal(32);
 			// Writes the default level straight to the settings. This step does not depend on the
 			// enabled-state check in btxOK_Click.
-			registrySettings.CurrentUserLevel = 32;
+			registrySettings.Friction = 32;
 			// Reuses the OK path to save the cleared flag and show the confirmation. Setting the
 			// switch to false above has already re-enabled grbTouch through ValueChanged, so the
 			// level is saved a second time there.

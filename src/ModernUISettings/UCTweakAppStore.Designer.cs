@@ -47,7 +47,7 @@ namespace ModernUISettings
 		[AccessedThroughProperty("BalloonTip1")]
 		private DevComponents.DotNetBar.BalloonTip _BalloonTip1;
 
-		App.RegistryModule.RegistrySettings UXmlTweakAppStore;
+		Module_Tweaks.MyCLSWindowsStoreTweak UXmlTweakAppStore;
 		string sDisableUAC;
 		string sAllTurnoff;
 
@@ -55,7 +55,7 @@ namespace ModernUISettings
 		{
 			base.Load += UCTweakAppStore_Load;
 
-			UXmlTweakAppStore = new App.RegistryModule.RegistrySettings();
+			UXmlTweakAppStore = new Module_Tweaks.MyCLSWindowsStoreTweak();
 			sDisableUAC       = App.ResourceStrings.GetString(8384);
 			sAllTurnoff       = App.ResourceStrings.GetString(8656);
 			InitializeComponent();

@@ -12,15 +12,15 @@ namespace ModernUISettings
 			LoadLanguage();
 			BalloonTip1.BalloonDisplaying += ShowHelpTip.BalloonTip_BalloonDisplaying;
             
-            App.RegistryModule.RegistrySettings U = UXmlTweakAppStore;
-            // Each switch is filled from its own setting: remove-store from LocalMachineDwordFlag,
-            // auto-download from LocalMachineToggle, portable-install store from
-            // LocalMachineSecondaryFlag. Setting Value here also fires
+            Module_Tweaks.MyCLSWindowsStoreTweak U = UXmlTweakAppStore;
+            // Each switch is filled from its own setting: remove-store from RemoveWindowsStore,
+            // auto-download from DisableAutoDownload, portable-install store from
+            // EnableWindowsStoreOnWTG. Setting Value here also fires
             // sbRemoveWindowsStore_ValueChanged, so the group box starts enabled or disabled to
             // match.
-            sbRemoveWindowsStore.Value = U.LocalMachineDwordFlag;
-            sbDisableAutoDownload.Value = U.LocalMachineToggle;
-            sbEnableWindowsStoreOnWTG.Value = U.LocalMachineSecondaryFlag;
+            sbRemoveWindowsStore.Value = U.RemoveWindowsStore;
+            sbDisableAutoDownload.Value = U.DisableAutoDownload;
+            sbEnableWindowsStoreOnWTG.Value = U.EnableWindowsStoreOnWTG;
             U = null;
         }
         
@@ -58,15 +58,15 @@ namespace ModernUISettings
         
         private void btxOK_Click(object sender, EventArgs e)
 		{
-            App.RegistryModule.RegistrySettings U = UXmlTweakAppStore;
+            Module_Tweaks.MyCLSWindowsStoreTweak U = UXmlTweakAppStore;
 
-            U.LocalMachineDwordFlag = sbRemoveWindowsStore.Value;
+            U.RemoveWindowsStore = sbRemoveWindowsStore.Value;
             // When the store is being removed, the other two settings are left as they were rather
             // than overwritten.
             if (!sbRemoveWindowsStore.Value)
             {
-                U.LocalMachineToggle = sbDisableAutoDownload.Value;
-                U.LocalMachineSecondaryFlag = sbEnableWindowsStoreOnWTG.Value;
+                U.DisableAutoDownload = sbDisableAutoDownload.Value;
+                U.EnableWindowsStoreOnWTG = sbEnableWindowsStoreOnWTG.Value;
             }
             U = null;
             if (System.Windows.Forms.MessageBox.Show(sDisableUAC, App.AppInfo.Title, System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question) == System.Windows.Forms.DialogResult.Yes)
