@@ -20,13 +20,13 @@ Friend Class EdidReader
 		Try
 			Dim query As New ManagementObjectSearcher("root\WMI", "Select * From WMIMonitorID")
 			For Each monitor As ManagementObject In query.Get
-				' After the loop, CurrentMonitor refers to the last WMI entry, which may have been
+				' After the loop, MonitorInfo refers to the last WMI entry, which may have been
 				' left out of the list.
-				DisplayHolder.CurrentMonitor = New EdidRecord()
-				DisplayHolder.CurrentMonitor.IsActive = CBool(monitor("Active"))
-				DisplayHolder.CurrentMonitor.PnpDeviceId = CStr(monitor("InstanceName"))
+				ModernUISettings.MonitorInfo = New EdidRecord()
+				ModernUISettings.MonitorInfo.IsActive = CBool(monitor("Active"))
+				ModernUISettings.MonitorInfo.PnpDeviceId = CStr(monitor("InstanceName"))
                 Dim friendlyName As String = UShortsToString(DirectCast(monitor("UserFriendlyName"), UShort()))
-                DisplayHolder.CurrentMonitor.DeviceName = friendlyName
+                ModernUISettings.MonitorInfo.DeviceName = friendlyName
 				Dim instanceName As String = monitor("InstanceName").ToString
 				' This uses the same two-character trim as DeviceKeyPath, so reads and writes use
 				' the same key.
@@ -47,8 +47,8 @@ Friend Class EdidReader
 							' Only single 128-byte blocks whose bytes sum to 0 modulo 256 are
 							' listed.
 							If edidBytes.Length = &H80 AndAlso checksum = 0 Then
-								DisplayHolder.CurrentMonitor.EdidBytes = edidBytes
-								monitors.Add(DisplayHolder.CurrentMonitor)
+								ModernUISettings.MonitorInfo.EdidBytes = edidBytes
+								monitors.Add(ModernUISettings.MonitorInfo)
 							End If
 						End If
 						key.Close()

@@ -1,4 +1,4 @@
-Imports W8MPCL
+Imports W10MPCL
 Imports Microsoft.Win32
 
 Namespace DisplayRegistry
@@ -10,7 +10,7 @@ Friend Module RegistrySettings
     ''' The product name must contain a "-", or index 1 throws when the module first loads. For
     ''' example, "Tool-Pro" gives Software\&lt;Company&gt;\Tool\Pro.
     ''' </summary>
-    Private settingsKeyPath As String = "Software\" & Trim(AppMeta.ApplicationInfo.Info.CompanyName) & "\" & Trim(AppMeta.ApplicationInfo.Info.ProductName.ToString().Split("-"c)(0)) & "\" & Trim(AppMeta.ApplicationInfo.Info.ProductName.ToString().Split("-"c)(1))
+    Private settingsKeyPath As String = "Software\" & Trim(My.Application.Info.CompanyName) & "\" & Trim(My.Application.Info.ProductName.ToString().Split("-"c)(0)) & "\" & Trim(My.Application.Info.ProductName.ToString().Split("-"c)(1))
     ''' <summary>
     ''' This is stored as the string value "Max Brightness" under the per-user key.
     ''' </summary>

@@ -1,5 +1,5 @@
 Imports System.IO
-Imports W8MPCL
+Imports W10MPCL
 Imports DisplayRegistry
 
 Namespace ModernUISettings
@@ -131,7 +131,7 @@ Public Class UCBackupMail
         FolderDialog.SelectedPath = RegistrySettings.StoredText
 
         If FolderDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If MessageBox.Show("Toàn bộ dữ liệu hiện tại của Email sẽ bị thay đổi sau khi phục hồi!" & vbCrLf & "Bạn có chắc chắn muốn phục hồi?", AppMeta.ApplicationInfo.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.No Then
+            If MessageBox.Show("Toàn bộ dữ liệu hiện tại của Email sẽ bị thay đổi sau khi phục hồi!" & vbCrLf & "Bạn có chắc chắn muốn phục hồi?", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.No Then
                 Exit Sub
             End If
 
@@ -166,7 +166,7 @@ Public Class UCBackupMail
     End Sub
 
     Private Sub btxBack_Click(sender As Object, e As EventArgs) Handles BtnCancel.Click
-        AppMeta.Tweaks.TouchScreenActions.CancelBackupMail()
+        My.Forms.TouchScreenActions.CancelBackupMail()
     End Sub
 
     Private Sub swbBackupAccount_ValueChanged(sender As Object, e As EventArgs) Handles SwitchAccount.ValueChanged

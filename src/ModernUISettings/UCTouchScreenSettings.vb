@@ -2,35 +2,35 @@ Imports DisplayRegistry
 
 Namespace ModernUISettings
 Public Class UCTouchScreenSettings
-    Dim OMTouchScreen As New SettingsStore.StartScreenSettings
+    Dim OMTouchScreen As New MyCLSWindowsStoreTweak
 
     Private Sub UCTouchScreenSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DescriptionLabel.ForeColor = Color.DimGray
         With OMTouchScreen
-            DisableTouchSwitch.Value = .TouchSettingsDisable
+            DisableTouchSwitch.Value = .DisableTouch
             ' NumericUpDown throws on a stored value outside 0–64.
-            FrictionNumeric.Value = .TouchSettingsInteger
+            FrictionNumeric.Value = .Friction
         End With
     End Sub
 
     Private Sub btxOK_Click(sender As Object, e As EventArgs) Handles OkButton.Click
-        OMTouchScreen.TouchSettingsDisable = DisableTouchSwitch.Value
+        OMTouchScreen.DisableTouch = DisableTouchSwitch.Value
         ' Enabled is false while TouchGroup is disabled, so friction is only saved when touch
         ' stays on.
-        If FrictionNumeric.Enabled Then OMTouchScreen.TouchSettingsInteger = FrictionNumeric.Value
-        MessageBox.Show(Language_File.MSG06_TouchScreenSave, AppMeta.ApplicationInfo.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If FrictionNumeric.Enabled Then OMTouchScreen.Friction = FrictionNumeric.Value
+        MessageBox.Show(Language_File.MSG06_TouchScreenSave, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub btxRestore_Click(sender As Object, e As EventArgs) Handles RestoreButton.Click
         DisableTouchSwitch.Value = False
         FrictionNumeric.Value = 32
-        OMTouchScreen.TouchSettingsInteger = 32
+        OMTouchScreen.Friction = 32
         ' Reuses the save handler, so the confirmation message also shows.
         btxOK_Click(Nothing, Nothing)
     End Sub
 
     Private Sub btxBack_Click(sender As Object, e As EventArgs) Handles BackButton.Click
-        AppMeta.Tweaks.TouchScreenActions.CancelTouchScreenSettings()
+        My.Forms.TouchScreenActions.CancelTouchScreenSettings()
     End Sub
 
     Private Sub swbDisableTouch_ValueChanged(sender As Object, e As EventArgs) Handles DisableTouchSwitch.ValueChanged

@@ -6,7 +6,7 @@ Public Class UCTweakModernUI
     Dim SetModernUI As New StartScreenSettings
 
     Private Sub UCTweakModernUI_Load(sender As Object, e As EventArgs) Handles Me.Load
-        AddHandler HelpBalloonTip.BalloonDisplaying, AddressOf W8MPCL.ShowHelpTip.BalloonTip_BalloonDisplaying
+        AddHandler HelpBalloonTip.BalloonDisplaying, AddressOf W10MPCL.ShowHelpTip.BalloonTip_BalloonDisplaying
 
         With SetModernUI
             ' Each switch mirrors the current stored setting, and the ValueChanged handlers below
@@ -60,13 +60,13 @@ Public Class UCTweakModernUI
         Dim result As DialogResult = MessageBox.Show("Restart explorer.exe để thay đổi thông tin quản trị của bạn?", "Windows JalroRen", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If result = DialogResult.Yes Then
             'Restart explorer.exe
-            W8MPCL.RefreshSettings.RestartExplorer()
+            W10MPCL.RefreshSettings.RestartExplorer()
         End If
     End Sub
    
     Private Sub RestoreButton_Click(sender As Object, e As EventArgs) Handles RestoreButton.Click
         If MessageBox.Show("Bạn có muốn khôi phục lại thiết lập gốc trên trang này?" & vbCrLf & "(Bạn có thể nhấn nút Bỏ qua để quay trở về nếu muốn)", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-            W8MPCL.SetCheckbox.TurnoffAllSwitchButton(Me, False)
+            W10MPCL.SetCheckbox.TurnoffAllSwitchButton(Me, False)
             ' The switches are cleared first so the save writes the all-off default state. This
             ' also asks about the restart. Passing Nothing works because the handler never reads
             ' sender or e.

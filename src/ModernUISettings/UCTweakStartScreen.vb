@@ -9,7 +9,7 @@ Public Class UCTweakStartScreen
     End Sub
 
     Private Sub UCTweakStartScreen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        AddHandler Me.HelpBalloonTip.BalloonDisplaying, AddressOf W8MPCL.ShowHelpTip.BalloonTip_BalloonDisplaying
+        AddHandler Me.HelpBalloonTip.BalloonDisplaying, AddressOf W10MPCL.ShowHelpTip.BalloonTip_BalloonDisplaying
         With DS
             NoChangingStartScreenBackgroundSwitch.Value = .NoChangingStartScreenBackground
             ForceStartBackgroundUpDown.Value = CDec(.ForceStartBackgroundTime)
@@ -66,14 +66,14 @@ Public Class UCTweakStartScreen
         End With
         Dim RS As DialogResult = MessageBox.Show(EncodedStrings.ID0066, EncodedStrings.ID0125, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         ' The settings are already saved. Explorer restarts only on Yes.
-        If RS = Windows.Forms.DialogResult.Yes Then W8MPCL.RefreshSettings.RestartExplorer()
+        If RS = Windows.Forms.DialogResult.Yes Then W10MPCL.RefreshSettings.RestartExplorer()
     End Sub
 
     Private Sub RestoreButton_Click(sender As Object, e As EventArgs) Handles RestoreButton.Click
-        Dim RS As DialogResult = MessageBox.Show(EncodedStrings.ID0110, AppMeta.ApplicationInfo.Info.Title,
+        Dim RS As DialogResult = MessageBox.Show(EncodedStrings.ID0110, My.Application.Info.Title,
                                                  MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If RS = Windows.Forms.DialogResult.Yes Then
-            Call W8MPCL.SetCheckbox.TurnoffAllSwitchButton(Me, False)
+            Call W10MPCL.SetCheckbox.TurnoffAllSwitchButton(Me, False)
             Me.ForceStartBackgroundUpDown.Value = 0
             DS.ForceStartBackgroundTime = 0
             ' Restore sets the time both in the control and in DS, because the OK path copies the
@@ -84,7 +84,7 @@ Public Class UCTweakStartScreen
     End Sub
 
     Private Sub BackButton_Click(sender As Object, e As EventArgs) Handles BackButton.Click
-        AppMeta.Tweaks.TouchScreenActions.CancelTweakII()
+        My.Forms.TouchScreenActions.CancelTweakII()
     End Sub
 
 End Class
