@@ -12,6 +12,16 @@ Friend Module ProgramWindow
     ''' Clears the scratch registry and the stand-ins' log, then shows the main window.
     ''' </summary>
     Function Start() As TouchScreenActions
+        ClearScratch()
+        Dim window = My.Forms.TouchScreenActions
+        window.Show()
+        Return window
+    End Function
+
+    ''' <summary>
+    ''' Empties the scratch registry and the stand-ins' log.
+    ''' </summary>
+    Sub ClearScratch()
         If Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH") Is Nothing Then Throw New InvalidOperationException("Run the tests with the README's command, on a scratch registry.")
         For Each root In {Registry.CurrentUser, Registry.LocalMachine}
             For Each name In root.GetSubKeyNames()
@@ -19,10 +29,7 @@ Friend Module ProgramWindow
             Next
         Next
         File.Delete(StubsLog)
-        Dim window = My.Forms.TouchScreenActions
-        window.Show()
-        Return window
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Clicks the place named in the main window and returns the screen it opens.
@@ -47,6 +54,21 @@ Friend Module ProgramWindow
         Return window.Controls.Count = 1 AndAlso window.Controls(0).Visible
     End Function
 
+    ''' <summary>
+    ''' The stored value, or Nothing where the key or value is missing.
+    ''' </summary>
+    Function Stored(root As RegistryKey, key As String, name As String) As Object
+        Using opened = root.OpenSubKey(key)
+            Return opened?.GetValue(name)
+        End Using
+    End Function
+
+    Sub Store(root As RegistryKey, key As String, name As String, value As Integer)
+        Using created = root.CreateSubKey(key)
+            created.SetValue(name, value, RegistryValueKind.DWord)
+        End Using
+    End Sub
+
     ReadOnly Property StubsLog As String
         Get
             Return Path.Combine(Environment.GetEnvironmentVariable("HOME"), "stubs.log")
@@ -54,10 +76,17 @@ Friend Module ProgramWindow
     End Property
 
     ''' <summary>
-    ''' The command lines the stand-ins in stubs/bin received.
+    ''' The command lines the stand-ins in stubs/bin received, once there are as many as expected
+    ''' (a program that isn't waited for logs its call later), or after five seconds.
     ''' </summary>
-    Function StubCalls() As String()
-        Return If(File.Exists(StubsLog), File.ReadAllLines(StubsLog), {})
+    Function StubCalls(Optional expected As Integer = 0) As String()
+        Dim calls As String() = {}
+        For tries = 1 To 50
+            If File.Exists(StubsLog) Then calls = File.ReadAllLines(StubsLog)
+            If calls.Length >= expected Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return calls
     End Function
 End Module
 
