@@ -72,7 +72,7 @@ Public Class UCBackupMail
                 End If
                 ' Backups made on the same day share one folder, named as
                 ' day-month-four-digit-year.
-                _PathSave = _pathTemp & "\WindowsEmailBackup\" & Format(Now, "dd-MM-yyyy") & "\"
+                _PathSave = Path.Combine(_pathTemp, "WindowsEmailBackup", Format(Now, "dd-MM-yyyy")) & Path.DirectorySeparatorChar
 
 
                 Cursor = Cursors.WaitCursor
@@ -145,7 +145,8 @@ Public Class UCBackupMail
                 For Each folder As String In Directory.GetDirectories(FolderDialog.SelectedPath)
                     ' Only subfolders named Mail, Contacts or People, in any letter case, are
                     ' restored, so the chosen folder must directly contain them.
-                    If folder.ToLower.EndsWith("\mail") OrElse folder.ToLower.EndsWith("\contacts") OrElse folder.ToLower.EndsWith("\people") Then
+                    Dim name As String = Path.GetFileName(folder).ToLower
+                    If name = "mail" OrElse name = "contacts" OrElse name = "people" Then
                         FileOperate.ShellCopy(folder, _Path, True, True)
                         ' Each matched folder adds 30, so all three reach 90, which stays within
                         ' the bar's range of 100.
