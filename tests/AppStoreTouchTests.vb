@@ -14,12 +14,6 @@ Public Class AppStoreTouchTests
     Private Const Magnifier = "Software\Microsoft\ScreenMagnifier\Magnifier"
     Private ReadOnly Window As TouchScreenActions = ProgramWindow.Start()
 
-    Private Sub Click(screen As Control, button As String, ParamArray answers As String())
-        Using New Dialogs(answers)
-            Member(Of ButtonX)(screen, button).PerformClick()
-        End Using
-    End Sub
-
     <Fact>
     Sub AppStoreSavesThePoliciesAndRestartsExplorer()
         Dim screen = Open(Of UCTweakAppStore)(Window, "App Store")
@@ -87,10 +81,7 @@ Public Class AppStoreTouchTests
 
         Member(Of SwitchButton)(screen, "DisableTouchSwitch").Value = False
         Member(Of NumericUpDown)(screen, "FrictionNumeric").Value = 20
-        Using dialogs As New Dialogs("OK")
-            Member(Of ButtonX)(screen, "OkButton").PerformClick()
-            Assert.Equal({"The touch screen settings are saved."}, dialogs.Messages)
-        End Using
+        Assert.Equal({"The touch screen settings are saved."}, Click(screen, "OkButton", "OK"))
 
         Assert.Equal(0, Stored(Registry.CurrentUser, Magnifier, "DisableTouch"))
         Assert.Equal(20, Stored(Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed"))

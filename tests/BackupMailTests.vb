@@ -57,9 +57,7 @@ Public Class BackupMailTests
         Member(Of SwitchButton)(screen, "SwitchPeople").Value = False
         Member(Of FolderBrowserDialog)(screen, "FolderDialog").SelectedPath = Chosen
 
-        Using New Dialogs("OK", "Yes")
-            Member(Of ButtonX)(screen, "BtnBackupMail").PerformClick()
-        End Using
+        Click(screen, "BtnBackupMail", "OK", "Yes")
 
         Dim backup = Path.Combine(Chosen, "WindowsEmailBackup", Date.Now.ToString("dd-MM-yyyy"))
         Assert.Equal("Mail", File.ReadAllText(Path.Combine(backup, "Mail", "1.eml")))
@@ -83,9 +81,7 @@ Public Class BackupMailTests
         W10MPCL.MyClsREG_SZ.SetRegValue(Registry.CurrentUser, SettingsKey, "Max Brightness", Chosen)
         Dim screen = Open(Of UserControl)(Window, "Backup mail")
 
-        Using New Dialogs("OK", "Yes")
-            Member(Of ButtonX)(screen, "BtnRestoreMail").PerformClick()
-        End Using
+        Click(screen, "BtnRestoreMail", "OK", "Yes")
 
         Assert.Equal(Chosen, Member(Of FolderBrowserDialog)(screen, "FolderDialog").SelectedPath)
         Assert.Equal("Mail", File.ReadAllText(Path.Combine(MailStore, "Mail", "1.eml")))

@@ -55,6 +55,16 @@ Friend Module ProgramWindow
     End Function
 
     ''' <summary>
+    ''' Clicks the screen's button, answers the dialogs it shows, and returns their messages.
+    ''' </summary>
+    Function Click(screen As Control, button As String, ParamArray answers As String()) As List(Of String)
+        Using dialogs As New Dialogs(answers)
+            Member(Of DevComponents.DotNetBar.ButtonX)(screen, button).PerformClick()
+            Return dialogs.Messages
+        End Using
+    End Function
+
+    ''' <summary>
     ''' The stored value, or Nothing where the key or value is missing.
     ''' </summary>
     Function Stored(root As RegistryKey, key As String, name As String) As Object

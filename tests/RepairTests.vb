@@ -9,35 +9,31 @@ Public Class RepairTests
 
     Private ReadOnly Window As TouchScreenActions = ProgramWindow.Start()
 
-    Private Function Click(button As String, ParamArray answers As String()) As List(Of String)
-        Dim screen = Open(Of UCRepair)(Window, "Repair")
-        Using dialogs As New Dialogs(answers)
-            Member(Of ButtonX)(screen, button).PerformClick()
-            Return dialogs.Messages
-        End Using
+    Private Function Fix(button As String, ParamArray answers As String()) As List(Of String)
+        Return Click(Open(Of UCRepair)(Window, "Repair"), button, answers)
     End Function
 
     <Fact>
     Sub FixStoreRunsWsresetThenSaysDone()
-        Assert.Equal({"The repair is done. " & App.AppInfo.TOOL_NAME}, Click("btxFixWinStore", "OK"))
+        Assert.Equal({"The repair is done. " & App.AppInfo.TOOL_NAME}, Fix("btxFixWinStore", "OK"))
         Assert.Equal({"Wsreset.exe "}, StubCalls())
     End Sub
 
     <Fact>
     Sub FixSettingsRunsWsresetWithItsSwitch()
-        Assert.Single(Click("btxFixSettings", "OK"))
+        Assert.Single(Fix("btxFixSettings", "OK"))
         Assert.Equal({"Wsreset.exe -DisablingExpressPrefs"}, StubCalls())
     End Sub
 
     <Fact>
     Sub FixAllAppsRegistersTheAppsThroughPowershellOnYes()
-        Assert.Equal(2, Click("btnXFixAllApps", "Yes", "OK").Count)
+        Assert.Equal(2, Fix("btnXFixAllApps", "Yes", "OK").Count)
         Assert.Equal({"powershell.exe -NoProfile -Command Get-AppXPackage -AllUsers | foreach {Add-AppxPackage -DisableDevelopmentMode -Register ""$($_.InstallLocation)\AppXManifest.xml""}"}, StubCalls())
     End Sub
 
     <Fact>
     Sub FixAllAppsRunsNothingOnNo()
-        Assert.Equal({"Register every Windows app again for all users? This can take several minutes."}, Click("btnXFixAllApps", "No"))
+        Assert.Equal({"Register every Windows app again for all users? This can take several minutes."}, Fix("btnXFixAllApps", "No"))
         Assert.Empty(StubCalls())
     End Sub
 

@@ -17,12 +17,6 @@ Public Class StartScreenTests
         Return Member(Of SwitchButton)(screen, name)
     End Function
 
-    Private Sub Click(screen As Control, button As String, ParamArray answers As String())
-        Using New Dialogs(answers)
-            Member(Of ButtonX)(screen, button).PerformClick()
-        End Using
-    End Sub
-
     <Fact>
     Sub StartScreenSavesItsSettingsAndRestartsExplorer()
         Dim screen = Open(Of UserControl)(Window, "Start screen")
@@ -80,10 +74,7 @@ Public Class StartScreenTests
         Store(Registry.CurrentUser, UserExplorer, "ListDesktopAppsFirst", 1)
         Dim screen = Open(Of UserControl)(Window, "Start screen")
 
-        Using dialogs As New Dialogs("Yes", "No")
-            Member(Of ButtonX)(screen, "RestoreButton").PerformClick()
-            Assert.Equal({"ID0110", "ID0066"}, dialogs.Messages)
-        End Using
+        Assert.Equal({"ID0110", "ID0066"}, Click(screen, "RestoreButton", "Yes", "No"))
 
         Assert.Null(Stored(Registry.LocalMachine, Personalization, "ForceStartBackground"))
         Assert.Null(Stored(Registry.CurrentUser, UserPolicies, "NoChangeStartMenu"))
