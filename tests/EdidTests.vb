@@ -4,7 +4,7 @@ Imports DisplayRegistry
 ''' EDID records, on registry data made for the test.
 ''' </summary>
 Public Class EdidTests
-    Private Const Parameters = "SYSTEM\CurrentControlSet\Control\Class\DISPLAY\TEST\Device Parameters"
+    Private Const Parameters = "SYSTEM\CurrentControlSet\Enum\DISPLAY\TEST\Device Parameters"
 
     Sub New()
         ClearScratch()
@@ -25,6 +25,17 @@ Public Class EdidTests
         monitor.SetDiagonal(24)
         Assert.Equal(53, monitor.WidthCm)
         Assert.Equal(30, monitor.HeightCm)
+
+        ' A projector reports 0 x 0 cm; its preferred mode, 1920 x 1080, gives the ratio.
+        monitor.WidthCm = 0
+        monitor.HeightCm = 0
+        monitor.EdidBytes(56) = &H80
+        monitor.EdidBytes(58) = &H70
+        monitor.EdidBytes(59) = &H38
+        monitor.EdidBytes(61) = &H40
+        monitor.SetDiagonal(100)
+        Assert.Equal(221, monitor.WidthCm)
+        Assert.Equal(125, monitor.HeightCm)
     End Sub
 
     <Fact>

@@ -35,7 +35,7 @@ Friend Class EdidRecord
     End Property
     Private ReadOnly Property DeviceKeyPath() As String
         Get
-            Return "SYSTEM\CurrentControlSet\Control\Class\" & PnpDeviceId.Substring(0, PnpDeviceId.Length - 2) & "\"
+            Return "SYSTEM\CurrentControlSet\Enum\" & PnpDeviceId.Substring(0, PnpDeviceId.Length - 2) & "\"
         End Get
     End Property
     Private ReadOnly Property DeviceParametersPath() As String
@@ -49,6 +49,9 @@ Friend Class EdidRecord
         ' The current aspect ratio is kept, and the height is solved from d² = h²(1 + r²). For
         ' example, at 24 inches with r = 52/29, h = 29.69 and w = 53.24, which round to 53 x 30.
         Dim aspectRatio As Double = WidthCm / HeightCm
+        ' A projector reports no image size, so the ratio of its preferred mode's active pixels
+        ' (the first detailed timing, bytes 54 to 71) stands in.
+        If WidthCm = 0 OrElse HeightCm = 0 Then aspectRatio = (EdidBytes(56) + (EdidBytes(58) >> 4) * 256) / (EdidBytes(59) + (EdidBytes(61) >> 4) * 256)
         diagonalCm = diagonalInches * 2.54
         newHeight = Math.Sqrt(Math.Pow(diagonalCm, 2) / (1 + Math.Pow(aspectRatio, 2)))
         Dim newWidth As Double = aspectRatio * newHeight
