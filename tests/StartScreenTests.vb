@@ -68,6 +68,15 @@ Public Class StartScreenTests
     End Sub
 
     <Fact>
+    Sub StartScreenLoadsPastAnOutOfRangeTime()
+        Store(Registry.LocalMachine, Personalization, "ForceStartBackground", 25)
+        Store(Registry.CurrentUser, UserExplorer, "ShowRunAsDifferentUserInStart", 1)
+        Dim screen = Open(Of UserControl)(Window, "Start screen")
+        Assert.Equal(0D, Member(Of NumericUpDown)(screen, "ForceStartBackgroundUpDown").Value)
+        Assert.True(Switch(screen, "ShowRunAsDifferentUserSwitch").Value)
+    End Sub
+
+    <Fact>
     Sub StartScreenRestoreTurnsEverythingOffAndSaves()
         Store(Registry.LocalMachine, Personalization, "ForceStartBackground", 7)
         Store(Registry.CurrentUser, UserPolicies, "NoChangeStartMenu", 1)

@@ -12,7 +12,11 @@ Public Class UCTweakStartScreen
         AddHandler Me.HelpBalloonTip.BalloonDisplaying, AddressOf W10MPCL.ShowHelpTip.BalloonTip_BalloonDisplaying
         With DS
             NoChangingStartScreenBackgroundSwitch.Value = .NoChangingStartScreenBackground
-            ForceStartBackgroundUpDown.Value = CDec(.ForceStartBackgroundTime)
+            ' As in OK, an out-of-range stored time is left out of the control.
+            Try
+                ForceStartBackgroundUpDown.Value = CDec(.ForceStartBackgroundTime)
+            Catch ex As Exception
+            End Try
             ShowDesktopBackgroundOnStartSwitch.Value = .ShowDesktopBackgroundOnStart
             NoChangeStartScreenSwitch.Value = .NoChangeStartScreen
             ShowRunAsDifferentUserSwitch.Value = .ShowRunAsDifferentUser
