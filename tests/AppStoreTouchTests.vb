@@ -84,7 +84,7 @@ Public Class AppStoreTouchTests
         Assert.Equal({"The touch screen settings are saved."}, Click(screen, "OkButton", "OK"))
 
         Assert.Equal(0, Stored(Registry.CurrentUser, Magnifier, "DisableTouch"))
-        Assert.Equal(20, Stored(Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed"))
+        Assert.Equal(Of Object)("20", Stored(Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed"))
         Member(Of ButtonX)(screen, "BackButton").PerformClick()
         Assert.True(ShowsPlaces(Window))
     End Sub
@@ -92,7 +92,7 @@ Public Class AppStoreTouchTests
     <Fact>
     Sub TouchScreenKeepsFrictionWhileTouchIsOffAndRestoresDefaults()
         Store(Registry.CurrentUser, Magnifier, "DisableTouch", 0)
-        Store(Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed", 50)
+        W10MPCL.MyClsREG_SZ.SetRegValue(Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed", "50")
         Dim screen = Open(Of UserControl)(Window, "Touch screen")
         Assert.False(Member(Of SwitchButton)(screen, "DisableTouchSwitch").Value)
         Assert.Equal(50D, Member(Of NumericUpDown)(screen, "FrictionNumeric").Value)
@@ -101,12 +101,12 @@ Public Class AppStoreTouchTests
         Member(Of SwitchButton)(screen, "DisableTouchSwitch").Value = True
         Click(screen, "OkButton", "OK")
         Assert.Null(Stored(Registry.CurrentUser, Magnifier, "DisableTouch"))
-        Assert.Equal(50, Stored(Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed"))
+        Assert.Equal(Of Object)("50", Stored(Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed"))
 
         Click(screen, "RestoreButton", "OK")
         Assert.False(Member(Of SwitchButton)(screen, "DisableTouchSwitch").Value)
         Assert.Equal(0, Stored(Registry.CurrentUser, Magnifier, "DisableTouch"))
-        Assert.Equal(32, Stored(Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed"))
+        Assert.Equal(Of Object)("32", Stored(Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -47,7 +47,9 @@ Public Module Module_Tweaks
                         ' OpenSubKey returns Nothing when the key is absent, and DeleteValue
                         ' throws when the value is absent. Both cases are swallowed, so clearing
                         ' an unset policy does nothing.
-                        Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Policies\Microsoft\WindowsStore", True).DeleteValue("AutoDownload")
+                        Using key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Policies\Microsoft\WindowsStore", True)
+                            key.DeleteValue("AutoDownload")
+                        End Using
                     Catch ex As Exception
                     End Try
                 End If
@@ -80,11 +82,11 @@ Public Module Module_Tweaks
             Set(ByVal value As String)
                 ' The value is written only if the permission change succeeds. Otherwise the
                 ' setter silently does nothing.
-                If RegistryPermission.ChangeRegistryKeyPermission("SOFTWARE\Clients\StartMenuInternet", False, False) Then
+                If RegistryPermission.ChangeRegistryKeyPermission("SOFTWARE\Microsoft\WindowsUpdate", False, False) Then
                     MyClsREG_SZ.SetRegValue(Microsoft.Win32.Registry.LocalMachine, "SOFTWARE\Microsoft\WindowsUpdate", "InstallLocation", value)
                     Application.DoEvents()
                     ' Restores the permission changed above, so the two calls must stay paired.
-                    RegistryPermission.RestoreKeyPermission("SOFTWARE\Clients\StartMenuInternet", True)
+                    RegistryPermission.RestoreKeyPermission("SOFTWARE\Microsoft\WindowsUpdate", True)
                 End If
             End Set
 
@@ -108,10 +110,10 @@ Public Module Module_Tweaks
         ''' </summary>
         Public Property Friction As Integer
             Get
-                Return MyClsREG_DWORD.GetRegValue(Microsoft.Win32.Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed", 32)
+                Return CInt(MyClsREG_SZ.GetRegValue(Microsoft.Win32.Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed", "32"))
             End Get
             Set(ByVal value As Integer)
-                MyClsREG_DWORD.SetRegValue(Microsoft.Win32.Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed", value, -2)
+                MyClsREG_SZ.SetRegValue(Microsoft.Win32.Registry.CurrentUser, "Control Panel\Mouse", "MouseSpeed", CStr(value))
             End Set
         End Property
 
