@@ -30,6 +30,7 @@ Public Class BackupMailTests
         Dim screen = Open(Of UserControl)(Window, "Backup mail")
         Assert.False(Member(Of GroupBox)(screen, "GrpBackupMail").Enabled)
         Assert.False(Member(Of ButtonX)(screen, "BtnBackupMail").Enabled)
+        Assert.False(Member(Of ButtonX)(screen, "BtnRestoreMail").Enabled)
         Member(Of ButtonX)(screen, "BtnCancel").PerformClick()
 
         MakeStore("Mail")
@@ -87,6 +88,27 @@ Public Class BackupMailTests
         Assert.Equal("Mail", File.ReadAllText(Path.Combine(MailStore, "Mail", "1.eml")))
         Assert.Equal("People", File.ReadAllText(Path.Combine(MailStore, "People", "1.eml")))
         Assert.False(Directory.Exists(Path.Combine(MailStore, "Other")))
+    End Sub
+
+    <Fact>
+    Sub FailedBackupAndRestoreShowTheErrorAndNotDone()
+        MakeStore("Mail")
+        File.WriteAllText(Path.Combine(Chosen, "WindowsEmailBackup"), "")
+        Dim screen = Open(Of UserControl)(Window, "Backup mail")
+        Member(Of FolderBrowserDialog)(screen, "FolderDialog").SelectedPath = Chosen
+
+        Assert.Empty(Click(screen, "BtnBackupMail", "OK"))
+        Assert.False(Member(Of ProgressBar)(screen, "BackupProgress").Visible)
+        Assert.Equal(Cursors.Default, screen.Cursor)
+        Assert.Null(Stored(Registry.CurrentUser, SettingsKey, "Max Brightness"))
+
+        ' The backup's 2.eml can't replace the store's folder of that name.
+        Directory.CreateDirectory(Path.Combine(Chosen, "Mail"))
+        File.WriteAllText(Path.Combine(Chosen, "Mail", "2.eml"), "Mail")
+        Directory.CreateDirectory(Path.Combine(MailStore, "Mail", "2.eml"))
+        W10MPCL.MyClsREG_SZ.SetRegValue(Registry.CurrentUser, SettingsKey, "Max Brightness", Chosen)
+        Click(screen, "BtnRestoreMail", "OK", "Yes")
+        Assert.NotEqual("ĐÃ PHỤC HỒI XONG", Member(Of Label)(screen, "LblBackupStatus").Text)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

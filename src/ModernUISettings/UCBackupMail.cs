@@ -45,13 +45,14 @@ namespace ModernUISettings
 
 
 			// An empty result means no profile folder could be found. The whole group and the
-			// backup button are then disabled, and the folder checks below are skipped.
+			// backup and restore buttons are then disabled, and the folder checks below are skipped.
 			strBackupAccount = GetAccountPath();
 
 			if (Operators.CompareString(strBackupAccount, "", false) == 0)
 			{
 				grbBackupMail.Enabled = false;
 				btxBackupMail.Enabled = false;
+				btxRestoreMail.Enabled = false;
 				return;
 			}
 
@@ -121,6 +122,9 @@ namespace ModernUISettings
 				}
 				catch (Exception ex)
 				{
+					this.Cursor = Cursors.Default;
+					ProgressBar1.Visible = false;
+					lblBackupStatus.Text = ex.Message;
 				}
 			}
 		}
@@ -137,6 +141,7 @@ namespace ModernUISettings
 					ProgressBar1.Value = 0;
 					lblBackupStatus.Text = strRestoreMsgPath + "中...";
 					Application.DoEvents();
+					string status = strRestoreMsgOKp + "完成!";
 					try
 					{
 						// Only top-level folders of the chosen path are checked. Names are
@@ -158,11 +163,12 @@ namespace ModernUISettings
 					}
 					catch (Exception ex)
 					{
+						status = ex.Message;
 					}
-					// These steps run after the try block, so the cursor and status are reset even
-					// when the copy throws.
+					// These steps run after the try block, so the cursor is reset and the status
+					// shows the error when the copy throws.
 					this.Cursor = Cursors.Default;
-					lblBackupStatus.Text = strRestoreMsgOKp + "完成!";
+					lblBackupStatus.Text = status;
 					Application.DoEvents();
 					ProgressBar1.Visible = false;
 				}

@@ -14,13 +14,14 @@ Public Class UCBackupMail
         SwitchEmail.Value = Not RegistrySettings.BoolSettingTwo
         SwitchPeople.Value = Not RegistrySettings.BoolSettingThree
 
-        ' An empty path means the mail store was not found, so the whole panel and the backup
-        ' button are turned off.
+        ' An empty path means the mail store was not found, so the whole panel and the backup and
+        ' restore buttons are turned off.
         _Path = FindPathBackupEmailExchange()
         If _Path = "" Then
             GrpBackupMail.Enabled = False
 
             BtnBackupMail.Enabled = False
+            BtnRestoreMail.Enabled = False
         Else
             If Not Directory.Exists(_Path & "\Contacts") Then
                 SwitchAccount.Enabled = False
@@ -120,7 +121,9 @@ Public Class UCBackupMail
                     System.Diagnostics.Process.Start("explorer.exe", "/e,/select," + _PathSave)
                 End If
             Catch ex As Exception
-
+                Cursor = Cursors.Default
+                BackupProgress.Visible = False
+                LblBackupStatus.Text = ex.Message
             End Try
         End If
     End Sub
@@ -141,6 +144,7 @@ Public Class UCBackupMail
             LblBackupStatus.Text = "ĐANG TIẾN HÀNH PHỤC HỒI DỮ LIỆU..."
             Application.DoEvents()
             ' restoring up Mails, Contacts and People
+            Dim status As String = "ĐÃ PHỤC HỒI XONG"
             Try
                 For Each folder As String In Directory.GetDirectories(FolderDialog.SelectedPath)
                     ' Only subfolders named Mail, Contacts or People, in any letter case, are
@@ -155,10 +159,11 @@ Public Class UCBackupMail
                     End If
                 Next
             Catch ex As Exception
+                status = ex.Message
             End Try
 
             Cursor = Cursors.Default
-            LblBackupStatus.Text = "ĐÃ PHỤC HỒI XONG"
+            LblBackupStatus.Text = status
             Application.DoEvents()
             BackupProgress.Visible = False
 
