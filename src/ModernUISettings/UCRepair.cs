@@ -573,14 +573,18 @@ namespace ModernUISettings
                 // are processed too, so another button can start a second run during this loop.
                 while (!p.HasExited)
                     Application.DoEvents();
+                p.Dispose();
             }
             catch (Exception ex)
             {
-                // A failed start, for example a missing executable, is swallowed. The code falls
-                // through to reset the cursor and still shows the completion message.
+                // A failed start, for example a missing executable, resets the cursor and shows
+                // the error instead of the completion message.
                 ProjectData.SetProjectError(ex);
                 var error = ex;
                 ProjectData.ClearProjectError();
+                Cursor = Cursors.Default;
+                MessageBox.Show(error.Message, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                return;
             }
 
             Cursor = Cursors.Default;
@@ -603,12 +607,16 @@ namespace ModernUISettings
                 p.Start();
                 while (!p.HasExited)
                     Application.DoEvents();
+                p.Dispose();
             }
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
                 var error = ex;
                 ProjectData.ClearProjectError();
+                Cursor = Cursors.Default;
+                MessageBox.Show(error.Message, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                return;
             }
 
             Cursor = Cursors.Default;
@@ -645,7 +653,7 @@ namespace ModernUISettings
                     }
 
                     // The completion message is shown only if every line ran without throwing. An
-                    // exception skips it and is swallowed, so the user gets no message at all.
+                    // exception skips it, and the catch shows the error instead.
                     MessageBox.Show(this, scriptReinstallAllApps + AppInfo.TOOL_NAME, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Information);
                 }
                 catch (Exception ex)
@@ -653,9 +661,10 @@ namespace ModernUISettings
                     ProjectData.SetProjectError(ex);
                     var error = ex;
                     ProjectData.ClearProjectError();
+                    MessageBox.Show(this, error.Message, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Error);
                 }
 
-                // Runs whether the script succeeded or failed, because the catch above swallows
+                // Runs whether the script succeeded or failed, because the catch above handles
                 // the exception.
                 UseWaitCursor = false;
             }
