@@ -72,6 +72,17 @@ Public Class BackupMailTests
     End Sub
 
     <Fact>
+    Sub BackupSkipsTheFoldersTheStoreLacks()
+        MakeStore("Mail")
+        Dim screen = Open(Of UserControl)(Window, "Backup mail")
+        Member(Of FolderBrowserDialog)(screen, "FolderDialog").SelectedPath = Chosen
+
+        Click(screen, "BtnBackupMail", "OK", "No")
+
+        Assert.Equal("Mail", File.ReadAllText(Path.Combine(Chosen, "WindowsEmailBackup", Date.Now.ToString("dd-MM-yyyy"), "Mail", "1.eml")))
+    End Sub
+
+    <Fact>
     Sub RestoreCopiesTheChosenFoldersBackIntoTheStore()
         MakeStore("Mail")
         File.WriteAllText(Path.Combine(MailStore, "Mail", "1.eml"), "changed")

@@ -90,20 +90,20 @@ namespace ModernUISettings
 					// The copies run on the UI thread, so DoEvents is needed for the label and
 					// progress bar to repaint between steps.
 					Application.DoEvents();
-					if (sbBackupAccount.Value)
+					if (sbBackupAccount.Value && sbBackupAccount.Enabled)
 					{
 						FileOperate.ShellCopy(strBackupAccount + @"\AppData\Local\Comms\UnistoreDB", strMyBackupPath, true, true);
 					}
 					// The progress steps are fixed at 20, 70 and 100 whether or not each copy ran.
 					ProgressBar1.Value = 20;
 					Application.DoEvents();
-					if (sbBackupEmail.Value)
+					if (sbBackupEmail.Value && sbBackupEmail.Enabled)
 					{
 						FileOperate.ShellCopy(strBackupAccount + @"\AppData\Local\Comms\Unistore", strMyBackupPath, true, true);
 					}
 					ProgressBar1.Value = 70;
 					Application.DoEvents();
-					if (sbBackupPeople.Value)
+					if (sbBackupPeople.Value && sbBackupPeople.Enabled)
 					{
 						FileOperate.ShellCopy(strBackupAccount + @"\AppData\Local\People", strMyBackupPath, true, true);
 					}

@@ -83,8 +83,8 @@ Public Class UCBackupMail
                 ' bar to repaint.
                 Application.DoEvents()
 
-                ' backing up Contacts
-                If SwitchAccount.Value = True Then
+                ' backing up Contacts; a greyed switch's folder is missing, so it is skipped
+                If SwitchAccount.Value = True AndAlso SwitchAccount.Enabled Then
                     FileOperate.ShellCopy(_Path & "\Contacts", _PathSave, True, True)
                 End If
                 ' Progress steps are fixed at 20, 70 and 100 whichever switches are on.
@@ -92,7 +92,7 @@ Public Class UCBackupMail
                 Application.DoEvents()
 
                 ' backing up Mails
-                If SwitchEmail.Value = True Then
+                If SwitchEmail.Value = True AndAlso SwitchEmail.Enabled Then
                     FileOperate.ShellCopy(_Path & "\Mail", _PathSave, True, True)
                 End If
 
@@ -100,7 +100,7 @@ Public Class UCBackupMail
                 Application.DoEvents()
 
                 ' backing up People
-                If SwitchPeople.Value = True Then
+                If SwitchPeople.Value = True AndAlso SwitchPeople.Enabled Then
                     FileOperate.ShellCopy(_Path & "\People", _PathSave, True, True)
                 End If
                 BackupProgress.Value = 100
