@@ -14,7 +14,7 @@ Friend Module RegistrySettings
     ''' <summary>
     ''' This is stored as the string value "Max Brightness" under the per-user key.
     ''' </summary>
-    Public Property StoredText() As String
+    Public Property BackupPath() As String
         Get
             Return MyClsREG_SZ.GetRegValue(Registry.CurrentUser, settingsKeyPath, "Max Brightness", "")
         End Get
@@ -27,7 +27,7 @@ Friend Module RegistrySettings
     ''' The registry value names are the stored identity of each setting. Renaming one orphans
     ''' settings that users have already saved.
     ''' </summary>
-    Public Property BoolSettingOne() As Boolean
+    Public Property NoBackupAccount() As Boolean
         Get
             Return MyClsBlnREG_DWORD.RegIsSeted(Registry.CurrentUser, settingsKeyPath, "Brightness On")
         End Get
@@ -35,7 +35,7 @@ Friend Module RegistrySettings
             MyClsBlnREG_DWORD.SetRegValue(Registry.CurrentUser, settingsKeyPath, "Brightness On", value)
         End Set
     End Property
-    Public Property BoolSettingTwo() As Boolean
+    Public Property NoBackupEmail() As Boolean
         Get
             Return MyClsBlnREG_DWORD.RegIsSeted(Registry.CurrentUser, settingsKeyPath, "Shadow On")
         End Get
@@ -43,7 +43,7 @@ Friend Module RegistrySettings
             MyClsBlnREG_DWORD.SetRegValue(Registry.CurrentUser, settingsKeyPath, "Shadow On", value)
         End Set
     End Property
-    Public Property BoolSettingThree() As Boolean
+    Public Property NoBackupPeople() As Boolean
         Get
             Return MyClsBlnREG_DWORD.RegIsSeted(Registry.CurrentUser, settingsKeyPath, "Contrast On")
         End Get
@@ -55,7 +55,7 @@ Friend Module RegistrySettings
     ''' Keep "TranSPArancy" spelled exactly as it is, because existing values are stored under that
     ''' name. The same -2 is passed on both read and write.
     ''' </summary>
-    Public Property CounterOne() As Integer
+    Public Property Transparency() As Integer
         Get
             Return MyClsREG_DWORD.GetRegValue(Registry.CurrentUser, settingsKeyPath, "TranSPArancy", -2)
         End Get
@@ -63,7 +63,7 @@ Friend Module RegistrySettings
             MyClsREG_DWORD.SetRegValue(Registry.CurrentUser, settingsKeyPath, "TranSPArancy", value, -2)
         End Set
     End Property
-    Public Property CounterTwo() As Integer
+    Public Property ColorTemperature() As Integer
         Get
             Return MyClsREG_DWORD.GetRegValue(Registry.CurrentUser, settingsKeyPath, "ColorTemperature", -2)
         End Get

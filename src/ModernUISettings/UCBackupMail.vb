@@ -10,9 +10,9 @@ Public Class UCBackupMail
     Private Sub UCBackupMail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The stored flags are the inverse of the switches, so an unset flag (False) shows its
         ' switch as on.
-        SwitchAccount.Value = Not RegistrySettings.BoolSettingOne
-        SwitchEmail.Value = Not RegistrySettings.BoolSettingTwo
-        SwitchPeople.Value = Not RegistrySettings.BoolSettingThree
+        SwitchAccount.Value = Not RegistrySettings.NoBackupAccount
+        SwitchEmail.Value = Not RegistrySettings.NoBackupEmail
+        SwitchPeople.Value = Not RegistrySettings.NoBackupPeople
 
         ' An empty path means the mail store was not found, so the whole panel and the backup and
         ' restore buttons are turned off.
@@ -108,7 +108,7 @@ Public Class UCBackupMail
 
                 ' The dated folder is saved only after every copy has finished, and restore opens
                 ' its dialog there.
-                RegistrySettings.StoredText = _PathSave
+                RegistrySettings.BackupPath = _PathSave
 
                 Cursor = Cursors.Default
                 LblBackupStatus.Text = "ĐÃ BACKUP XONG"
@@ -131,7 +131,7 @@ Public Class UCBackupMail
     Private Sub btxRestoreMail_Click(sender As Object, e As EventArgs) Handles BtnRestoreMail.Click
         FolderDialog.Description = " Thư mục lưu dữ liệu backup"
 
-        FolderDialog.SelectedPath = RegistrySettings.StoredText
+        FolderDialog.SelectedPath = RegistrySettings.BackupPath
 
         If FolderDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             If MessageBox.Show("Toàn bộ dữ liệu hiện tại của Email sẽ bị thay đổi sau khi phục hồi!" & vbCrLf & "Bạn có chắc chắn muốn phục hồi?", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.No Then
@@ -177,7 +177,7 @@ Public Class UCBackupMail
 
     Private Sub swbBackupAccount_ValueChanged(sender As Object, e As EventArgs) Handles SwitchAccount.ValueChanged
         ' Same inverted flag as at load; the backup button is enabled while any switch is on.
-        RegistrySettings.BoolSettingOne = Not SwitchAccount.Value
+        RegistrySettings.NoBackupAccount = Not SwitchAccount.Value
 
         If SwitchAccount.Value = False AndAlso SwitchEmail.Value = False AndAlso SwitchPeople.Value = False Then
             BtnBackupMail.Enabled = False
@@ -187,7 +187,7 @@ Public Class UCBackupMail
     End Sub
 
     Private Sub swbBackupEmail_ValueChanged(sender As Object, e As EventArgs) Handles SwitchEmail.ValueChanged
-        RegistrySettings.BoolSettingTwo = Not SwitchEmail.Value
+        RegistrySettings.NoBackupEmail = Not SwitchEmail.Value
 
         If SwitchAccount.Value = False AndAlso SwitchEmail.Value = False AndAlso SwitchPeople.Value = False Then
             BtnBackupMail.Enabled = False
@@ -197,7 +197,7 @@ Public Class UCBackupMail
     End Sub
 
     Private Sub swbBackupPeople_ValueChanged(sender As Object, e As EventArgs) Handles SwitchPeople.ValueChanged
-        RegistrySettings.BoolSettingThree = Not SwitchPeople.Value
+        RegistrySettings.NoBackupPeople = Not SwitchPeople.Value
 
         If SwitchAccount.Value = False AndAlso SwitchEmail.Value = False AndAlso SwitchPeople.Value = False Then
             BtnBackupMail.Enabled = False
