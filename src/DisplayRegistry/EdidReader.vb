@@ -12,7 +12,7 @@ Friend Class EdidReader
         End While
         ReDim chars(length - 1)
         Array.Copy(values, chars, length)
-        Return New [String](chars)
+        Return New String(chars)
     End Function
 	Public Shared Function ReadMonitors() As List(Of EdidRecord)
 		Dim monitors As New List(Of EdidRecord)

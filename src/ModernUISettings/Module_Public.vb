@@ -1,5 +1,3 @@
-Imports W10MPCL
-
 Namespace ModernUISettings
 Module Module_Public
     ''' <summary>

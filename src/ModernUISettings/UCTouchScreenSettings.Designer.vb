@@ -32,7 +32,7 @@ Namespace ModernUISettings
         Me.BackButton = New DevComponents.DotNetBar.ButtonX()
         Me.TouchGroup = New System.Windows.Forms.GroupBox()
         Me.IconPictureBox = New System.Windows.Forms.PictureBox()
-        Me.RemoveWindowsStoreLabel = New System.Windows.Forms.Label()
+        Me.DisableTouchLabel = New System.Windows.Forms.Label()
         Me.DisableTouchSwitch = New DevComponents.DotNetBar.Controls.SwitchButton()
         Me.FrictionGroup.SuspendLayout()
         CType(Me.FrictionNumeric, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -149,16 +149,16 @@ Namespace ModernUISettings
         Me.IconPictureBox.TabIndex = 72
         Me.IconPictureBox.TabStop = False
         '
-        'RemoveWindowsStoreLabel
+        'DisableTouchLabel
         '
-        Me.RemoveWindowsStoreLabel.AutoSize = True
-        Me.RemoveWindowsStoreLabel.BackColor = System.Drawing.Color.Transparent
-        Me.RemoveWindowsStoreLabel.Location = New System.Drawing.Point(131, 15)
-        Me.RemoveWindowsStoreLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.RemoveWindowsStoreLabel.Name = "lblRemoveWindowsStore"
-        Me.RemoveWindowsStoreLabel.Size = New System.Drawing.Size(155, 19)
-        Me.RemoveWindowsStoreLabel.TabIndex = 91
-        Me.RemoveWindowsStoreLabel.Text = "Disable touch screen"
+        Me.DisableTouchLabel.AutoSize = True
+        Me.DisableTouchLabel.BackColor = System.Drawing.Color.Transparent
+        Me.DisableTouchLabel.Location = New System.Drawing.Point(131, 15)
+        Me.DisableTouchLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.DisableTouchLabel.Name = "lblRemoveWindowsStore"
+        Me.DisableTouchLabel.Size = New System.Drawing.Size(155, 19)
+        Me.DisableTouchLabel.TabIndex = 91
+        Me.DisableTouchLabel.Text = "Disable touch screen"
         '
         'DisableTouchSwitch
         '
@@ -175,7 +175,7 @@ Namespace ModernUISettings
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.SystemColors.Window
-        Me.Controls.Add(Me.RemoveWindowsStoreLabel)
+        Me.Controls.Add(Me.DisableTouchLabel)
         Me.Controls.Add(Me.OkButton)
         Me.Controls.Add(Me.DisableTouchSwitch)
         Me.Controls.Add(Me.RestoreButton)
@@ -205,7 +205,7 @@ Namespace ModernUISettings
     Friend WithEvents BackButton As DevComponents.DotNetBar.ButtonX
     Friend WithEvents TouchGroup As System.Windows.Forms.GroupBox
     Friend WithEvents IconPictureBox As System.Windows.Forms.PictureBox
-    Friend WithEvents RemoveWindowsStoreLabel As System.Windows.Forms.Label
+    Friend WithEvents DisableTouchLabel As System.Windows.Forms.Label
     Friend WithEvents DisableTouchSwitch As DevComponents.DotNetBar.Controls.SwitchButton
 
 End Class

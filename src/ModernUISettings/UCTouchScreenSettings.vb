@@ -1,12 +1,10 @@
-Imports DisplayRegistry
-
 Namespace ModernUISettings
 Public Class UCTouchScreenSettings
-    Dim OMTouchScreen As New MyCLSWindowsStoreTweak
+    Dim TouchSettings As New MyCLSWindowsStoreTweak
 
     Private Sub UCTouchScreenSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DescriptionLabel.ForeColor = Color.DimGray
-        With OMTouchScreen
+        With TouchSettings
             DisableTouchSwitch.Value = .DisableTouch
             ' NumericUpDown throws on a stored value outside 0–64.
             FrictionNumeric.Value = .Friction
@@ -14,17 +12,17 @@ Public Class UCTouchScreenSettings
     End Sub
 
     Private Sub btxOK_Click(sender As Object, e As EventArgs) Handles OkButton.Click
-        OMTouchScreen.DisableTouch = DisableTouchSwitch.Value
+        TouchSettings.DisableTouch = DisableTouchSwitch.Value
         ' Enabled is false while TouchGroup is disabled, so friction is only saved when touch
         ' stays on.
-        If FrictionNumeric.Enabled Then OMTouchScreen.Friction = FrictionNumeric.Value
+        If FrictionNumeric.Enabled Then TouchSettings.Friction = FrictionNumeric.Value
         MessageBox.Show(Language_File.MSG06_TouchScreenSave, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub btxRestore_Click(sender As Object, e As EventArgs) Handles RestoreButton.Click
         DisableTouchSwitch.Value = False
         FrictionNumeric.Value = 32
-        OMTouchScreen.Friction = 32
+        TouchSettings.Friction = 32
         ' Reuses the save handler, so the confirmation message also shows.
         btxOK_Click(Nothing, Nothing)
     End Sub

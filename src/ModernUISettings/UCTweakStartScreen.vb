@@ -1,8 +1,6 @@
-Imports DisplayRegistry
-
 Namespace ModernUISettings
 Public Class UCTweakStartScreen
-    Dim DS As New StartScreenSettings
+    Dim StartSettings As New StartScreenSettings
 
     Sub New()
         InitializeComponent()
@@ -10,7 +8,7 @@ Public Class UCTweakStartScreen
 
     Private Sub UCTweakStartScreen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AddHandler Me.HelpBalloonTip.BalloonDisplaying, AddressOf W10MPCL.ShowHelpTip.BalloonTip_BalloonDisplaying
-        With DS
+        With StartSettings
             NoChangingStartScreenBackgroundSwitch.Value = .NoChangingStartScreenBackground
             ' As in OK, an out-of-range stored time is left out of the control.
             Try
@@ -43,7 +41,7 @@ Public Class UCTweakStartScreen
     End Sub
 
     Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
-        With DS
+        With StartSettings
             .NoChangingStartScreenBackground = NoChangingStartScreenBackgroundSwitch.Value
             ' The time is saved only while the force-background switch is on. Otherwise the stored
             ' time is kept.
@@ -68,21 +66,21 @@ Public Class UCTweakStartScreen
             .MakeAllAppsDefault = MakeAllAppsDefaultSwitch.Value
             .ShowMoreApvApps = ShowMoreApvAppsSwitch.Value
         End With
-        Dim RS As DialogResult = MessageBox.Show(EncodedStrings.ID0066, EncodedStrings.ID0125, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        Dim result As DialogResult = MessageBox.Show(EncodedStrings.ID0066, EncodedStrings.ID0125, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         ' The settings are already saved. Explorer restarts only on Yes.
-        If RS = Windows.Forms.DialogResult.Yes Then W10MPCL.RefreshSettings.RestartExplorer()
+        If result = Windows.Forms.DialogResult.Yes Then W10MPCL.RefreshSettings.RestartExplorer()
     End Sub
 
     Private Sub RestoreButton_Click(sender As Object, e As EventArgs) Handles RestoreButton.Click
-        Dim RS As DialogResult = MessageBox.Show(EncodedStrings.ID0110, My.Application.Info.Title,
+        Dim result As DialogResult = MessageBox.Show(EncodedStrings.ID0110, My.Application.Info.Title,
                                                  MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-        If RS = Windows.Forms.DialogResult.Yes Then
+        If result = Windows.Forms.DialogResult.Yes Then
             Call W10MPCL.SetCheckbox.TurnoffAllSwitchButton(Me, False)
             Me.ForceStartBackgroundUpDown.Value = 0
-            DS.ForceStartBackgroundTime = 0
-            ' Restore sets the time both in the control and in DS, because the OK path copies the
-            ' control's value only while it is enabled. Calling the OK handler then saves the
-            ' reset values and asks about restarting Explorer.
+            StartSettings.ForceStartBackgroundTime = 0
+            ' Restore sets the time both in the control and in StartSettings, because the OK path
+            ' copies the control's value only while it is enabled. Calling the OK handler then
+            ' saves the reset values and asks about restarting Explorer.
             OkButton_Click(Nothing, Nothing)
         End If
     End Sub
