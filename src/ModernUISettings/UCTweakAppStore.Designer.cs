@@ -47,16 +47,16 @@ namespace ModernUISettings
 		[AccessedThroughProperty("BalloonTip1")]
 		private DevComponents.DotNetBar.BalloonTip _BalloonTip1;
 
-		Module_Tweaks.MyCLSWindowsStoreTweak UXmlTweakAppStore;
-		string sDisableUAC;
+		Module_Tweaks.MyCLSWindowsStoreTweak storeTweak;
+		string sRestartExplorer;
 		string sAllTurnoff;
 
 		public UCTweakAppStore()
 		{
 			base.Load += UCTweakAppStore_Load;
 
-			UXmlTweakAppStore = new Module_Tweaks.MyCLSWindowsStoreTweak();
-			sDisableUAC       = App.ResourceStrings.GetString(8384);
+			storeTweak        = new Module_Tweaks.MyCLSWindowsStoreTweak();
+			sRestartExplorer  = App.ResourceStrings.GetString(8384);
 			sAllTurnoff       = App.ResourceStrings.GetString(8656);
 			InitializeComponent();
 		}
@@ -254,17 +254,15 @@ namespace ModernUISettings
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				EventHandler value2 = btxBack_Click;
-				DevComponents.DotNetBar.ButtonX expr_07 = this._btxBack;
-				if (expr_07 != null)
+				EventHandler eventHandler = btxBack_Click;
+				if (this._btxBack != null)
 				{
-					expr_07.Click -= value2;
+					this._btxBack.Click -= eventHandler;
 				}
 				this._btxBack = value;
-				expr_07 = this._btxBack;
-				if (expr_07 != null)
+				if (this._btxBack != null)
 				{
-					expr_07.Click += value2;
+					this._btxBack.Click += eventHandler;
 				}
 			}
 		}
@@ -278,17 +276,15 @@ namespace ModernUISettings
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				EventHandler value2 = btxRestore_Click;
-				DevComponents.DotNetBar.ButtonX expr_07 = this._btxRestore;
-				if (expr_07 != null)
+				EventHandler eventHandler = btxRestore_Click;
+				if (this._btxRestore != null)
 				{
-					expr_07.Click -= value2;
+					this._btxRestore.Click -= eventHandler;
 				}
 				this._btxRestore = value;
-				expr_07 = this._btxRestore;
-				if (expr_07 != null)
+				if (this._btxRestore != null)
 				{
-					expr_07.Click += value2;
+					this._btxRestore.Click += eventHandler;
 				}
 			}
 		}
@@ -302,17 +298,15 @@ namespace ModernUISettings
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				EventHandler value2 = btxOK_Click;
-				DevComponents.DotNetBar.ButtonX expr_07 = this._btxOK;
-				if (expr_07 != null)
+				EventHandler eventHandler = btxOK_Click;
+				if (this._btxOK != null)
 				{
-					expr_07.Click -= value2;
+					this._btxOK.Click -= eventHandler;
 				}
 				this._btxOK = value;
-				expr_07 = this._btxOK;
-				if (expr_07 != null)
+				if (this._btxOK != null)
 				{
-					expr_07.Click += value2;
+					this._btxOK.Click += eventHandler;
 				}
 			}
 		}
@@ -339,17 +333,15 @@ namespace ModernUISettings
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				EventHandler value2 = sbRemoveWindowsStore_ValueChanged;
-				DevComponents.DotNetBar.Controls.SwitchButton expr_07 = this._sbRemoveWindowsStore;
-				if (expr_07 != null)
+				EventHandler eventHandler = sbRemoveWindowsStore_ValueChanged;
+				if (this._sbRemoveWindowsStore != null)
 				{
-					expr_07.ValueChanged -= value2;
+					this._sbRemoveWindowsStore.ValueChanged -= eventHandler;
 				}
 				this._sbRemoveWindowsStore = value;
-				expr_07 = this._sbRemoveWindowsStore;
-				if (expr_07 != null)
+				if (this._sbRemoveWindowsStore != null)
 				{
-					expr_07.ValueChanged += value2;
+					this._sbRemoveWindowsStore.ValueChanged += eventHandler;
 				}
 			}
 		}

@@ -1,5 +1,3 @@
-using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
 using System;
 using W10MPCL;
 
@@ -12,23 +10,21 @@ namespace ModernUISettings
 			LoadLanguage();
 			BalloonTip1.BalloonDisplaying += ShowHelpTip.BalloonTip_BalloonDisplaying;
             
-            Module_Tweaks.MyCLSWindowsStoreTweak U = UXmlTweakAppStore;
             // Each switch is filled from its own setting: remove-store from RemoveWindowsStore,
             // auto-download from DisableAutoDownload, portable-install store from
             // EnableWindowsStoreOnWTG. Setting Value here also fires
             // sbRemoveWindowsStore_ValueChanged, so the group box starts enabled or disabled to
             // match.
-            sbRemoveWindowsStore.Value = U.RemoveWindowsStore;
-            sbDisableAutoDownload.Value = U.DisableAutoDownload;
-            sbEnableWindowsStoreOnWTG.Value = U.EnableWindowsStoreOnWTG;
-            U = null;
+            sbRemoveWindowsStore.Value = storeTweak.RemoveWindowsStore;
+            sbDisableAutoDownload.Value = storeTweak.DisableAutoDownload;
+            sbEnableWindowsStoreOnWTG.Value = storeTweak.EnableWindowsStoreOnWTG;
         }
         
 		private void LoadLanguage()
 		{
             // Translation runs only when the current language is not the default one; otherwise
             // the texts set in InitializeComponent stay.
-            if (Operators.CompareString(MultiLanguage.CurrentLanguage, MultiLanguage.LanguageType.Default.ToString(), false) != 0)
+            if (MultiLanguage.CurrentLanguage != MultiLanguage.LanguageType.Default.ToString())
             {
                 MultiLanguage.SwitchButtonUpdateLangText(sbRemoveWindowsStore);
                 MultiLanguage.SwitchButtonUpdateLangText(sbDisableAutoDownload);
@@ -44,7 +40,7 @@ namespace ModernUISettings
 
                 // These two message texts are passed by ref so later dialogs show the translated
                 // wording.
-                MultiLanguage.StringUpdateLangText(ref sDisableUAC, 1579);
+                MultiLanguage.StringUpdateLangText(ref sRestartExplorer, 1579);
                 MultiLanguage.StringUpdateLangText(ref sAllTurnoff, 992);
             }
 		}
@@ -58,18 +54,15 @@ namespace ModernUISettings
         
         private void btxOK_Click(object sender, EventArgs e)
 		{
-            Module_Tweaks.MyCLSWindowsStoreTweak U = UXmlTweakAppStore;
-
-            U.RemoveWindowsStore = sbRemoveWindowsStore.Value;
+            storeTweak.RemoveWindowsStore = sbRemoveWindowsStore.Value;
             // When the store is being removed, the other two settings are left as they were rather
             // than overwritten.
             if (!sbRemoveWindowsStore.Value)
             {
-                U.DisableAutoDownload = sbDisableAutoDownload.Value;
-                U.EnableWindowsStoreOnWTG = sbEnableWindowsStoreOnWTG.Value;
+                storeTweak.DisableAutoDownload = sbDisableAutoDownload.Value;
+                storeTweak.EnableWindowsStoreOnWTG = sbEnableWindowsStoreOnWTG.Value;
             }
-            U = null;
-            if (System.Windows.Forms.MessageBox.Show(sDisableUAC, App.AppInfo.Title, System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question) == System.Windows.Forms.DialogResult.Yes)
+            if (System.Windows.Forms.MessageBox.Show(sRestartExplorer, App.AppInfo.Title, System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question) == System.Windows.Forms.DialogResult.Yes)
             {
                 RefreshSettings.RestartExplorer();
             }
