@@ -39,7 +39,7 @@ namespace ModernUISettings
         // Required by the Windows Form Designer
         private IContainer components;
 
-        private string scriptReinstallAllApps;
+        private string doneMessage;
 
         // NOTE: The following procedure is required by the Windows Form Designer
         // It can be modified using the Windows Form Designer.  
@@ -304,18 +304,16 @@ namespace ModernUISettings
             [MethodImpl(MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = btxFixWinStore_Click;
-                ButtonX btxFixWinStore = this._btxFixWinStore;
-                if (btxFixWinStore != null)
+                EventHandler eventHandler = btxFixWinStore_Click;
+                if (this._btxFixWinStore != null)
                 {
-                    btxFixWinStore.Click -= value2;
+                    this._btxFixWinStore.Click -= eventHandler;
                 }
 
                 this._btxFixWinStore = value;
-                btxFixWinStore = this._btxFixWinStore;
-                if (btxFixWinStore != null)
+                if (this._btxFixWinStore != null)
                 {
-                    btxFixWinStore.Click += value2;
+                    this._btxFixWinStore.Click += eventHandler;
                 }
             }
         }
@@ -374,18 +372,16 @@ namespace ModernUISettings
             [MethodImpl(MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = btxFixSettings_Click;
-                ButtonX btxFixSettings = this._btxFixSettings;
-                if (btxFixSettings != null)
+                EventHandler eventHandler = btxFixSettings_Click;
+                if (this._btxFixSettings != null)
                 {
-                    btxFixSettings.Click -= value2;
+                    this._btxFixSettings.Click -= eventHandler;
                 }
 
                 this._btxFixSettings = value;
-                btxFixSettings = this._btxFixSettings;
-                if (btxFixSettings != null)
+                if (this._btxFixSettings != null)
                 {
-                    btxFixSettings.Click += value2;
+                    this._btxFixSettings.Click += eventHandler;
                 }
             }
         }
@@ -415,18 +411,16 @@ namespace ModernUISettings
             [MethodImpl(MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = btxBack_Click;
-                ButtonX btxBack = this._btxBack;
-                if (btxBack != null)
+                EventHandler eventHandler = btxBack_Click;
+                if (this._btxBack != null)
                 {
-                    btxBack.Click -= value2;
+                    this._btxBack.Click -= eventHandler;
                 }
 
                 this._btxBack = value;
-                btxBack = this._btxBack;
-                if (btxBack != null)
+                if (this._btxBack != null)
                 {
-                    btxBack.Click += value2;
+                    this._btxBack.Click += eventHandler;
                 }
             }
         }
@@ -479,18 +473,16 @@ namespace ModernUISettings
             [MethodImpl(MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = btnXFixAllApps_Click;
-                ButtonX btnXFixAllApps = this._btnXFixAllApps;
-                if (btnXFixAllApps != null)
+                EventHandler eventHandler = btnXFixAllApps_Click;
+                if (this._btnXFixAllApps != null)
                 {
-                    btnXFixAllApps.Click -= value2;
+                    this._btnXFixAllApps.Click -= eventHandler;
                 }
 
                 this._btnXFixAllApps = value;
-                btnXFixAllApps = this._btnXFixAllApps;
-                if (btnXFixAllApps != null)
+                if (this._btnXFixAllApps != null)
                 {
-                    btnXFixAllApps.Click += value2;
+                    this._btnXFixAllApps.Click += eventHandler;
                 }
             }
         }
@@ -517,7 +509,7 @@ namespace ModernUISettings
             Load += UCRepair_Load;
             // Loaded before InitializeComponent. updateLanguage may replace it during Load, so the
             // resource value is only the default-language text.
-            scriptReinstallAllApps = MyProject.Resources.ReadForWinStore;
+            doneMessage = MyProject.Resources.ReadForWinStore;
             InitializeComponent();
         }
 
@@ -537,25 +529,25 @@ namespace ModernUISettings
         {
             // Ordinal, case-sensitive comparison. Controls keep their designer texts only when the
             // language name equals the Default enum name exactly.
-            if (Operators.CompareString(MultiLanguage.CurrentLanguage, MultiLanguage.LanguageType.Default.ToString(), false) != 0)
+            if (MultiLanguage.CurrentLanguage != MultiLanguage.LanguageType.Default.ToString())
             {
-                MultiLanguage.ComponentUpdateLangText((Control)gbRegStore, 1565);
-                MultiLanguage.ComponentUpdateLangText((Control)lblFixWinStore, 1566);
-                MultiLanguage.ComponentUpdateLangText((Control)gbFixSettings, 1567);
-                MultiLanguage.ComponentUpdateLangText((Control)lblFixSettings, 1568);
+                MultiLanguage.ComponentUpdateLangText(gbRegStore, 1565);
+                MultiLanguage.ComponentUpdateLangText(lblFixWinStore, 1566);
+                MultiLanguage.ComponentUpdateLangText(gbFixSettings, 1567);
+                MultiLanguage.ComponentUpdateLangText(lblFixSettings, 1568);
 
-                MultiLanguage.ComponentUpdateLangText((Control)gbRegWinApp, 1569);
-                MultiLanguage.ComponentUpdateLangText((Control)lblFixWinApps, 1570);
+                MultiLanguage.ComponentUpdateLangText(gbRegWinApp, 1569);
+                MultiLanguage.ComponentUpdateLangText(lblFixWinApps, 1570);
 
-                MultiLanguage.ComponentUpdateLangText((Control)btxBack, 1558);
+                MultiLanguage.ComponentUpdateLangText(btxBack, 1558);
                 // The three Fix buttons share text id 1305.
-                MultiLanguage.ComponentUpdateLangText((Control)btxFixWinStore, 1305);
-                MultiLanguage.ComponentUpdateLangText((Control)btxFixSettings, 1305);
-                MultiLanguage.ComponentUpdateLangText((Control)btnXFixAllApps, 1305);
+                MultiLanguage.ComponentUpdateLangText(btxFixWinStore, 1305);
+                MultiLanguage.ComponentUpdateLangText(btxFixSettings, 1305);
+                MultiLanguage.ComponentUpdateLangText(btnXFixAllApps, 1305);
 
                 // Overwrites the field in place by ref. The three completion messages then use the
                 // translated text.
-                MultiLanguage.StringUpdateLangText(ref scriptReinstallAllApps, 1304);
+                MultiLanguage.StringUpdateLangText(ref doneMessage, 1304);
             }
         }
 
@@ -579,18 +571,15 @@ namespace ModernUISettings
             {
                 // A failed start, for example a missing executable, resets the cursor and shows
                 // the error instead of the completion message.
-                ProjectData.SetProjectError(ex);
-                var error = ex;
-                ProjectData.ClearProjectError();
                 Cursor = Cursors.Default;
-                MessageBox.Show(error.Message, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                MessageBox.Show(ex.Message, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Error);
                 return;
             }
 
             Cursor = Cursors.Default;
-            // This message text comes from scriptReinstallAllApps, which holds the localised text
+            // This message text comes from doneMessage, which holds the localised text
             // 1304 when a language is selected, with the tool name appended.
-            MessageBox.Show(scriptReinstallAllApps + AppInfo.TOOL_NAME, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Information);
+            MessageBox.Show(doneMessage + AppInfo.TOOL_NAME, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Information);
         }
 
         private void btxFixSettings_Click(object sender, EventArgs e)
@@ -611,16 +600,13 @@ namespace ModernUISettings
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
-                var error = ex;
-                ProjectData.ClearProjectError();
                 Cursor = Cursors.Default;
-                MessageBox.Show(error.Message, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                MessageBox.Show(ex.Message, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Error);
                 return;
             }
 
             Cursor = Cursors.Default;
-            MessageBox.Show(scriptReinstallAllApps + AppInfo.TOOL_NAME, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Information);
+            MessageBox.Show(doneMessage + AppInfo.TOOL_NAME, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Information);
         }
 
         /// <summary>
@@ -646,22 +632,19 @@ namespace ModernUISettings
                 {
                     // The list holds one line here. More lines would run in order, with a 500 ms
                     // pause after each, all on the UI thread.
-                    foreach (object psLine in psLines)
+                    foreach (string psLine in psLines)
                     {
-                        Powershell.RunPowershellScript(Conversions.ToString(psLine));
+                        Powershell.RunPowershellScript(psLine);
                         Thread.Sleep(500);
                     }
 
                     // The completion message is shown only if every line ran without throwing. An
                     // exception skips it, and the catch shows the error instead.
-                    MessageBox.Show(this, scriptReinstallAllApps + AppInfo.TOOL_NAME, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Information);
+                    MessageBox.Show(this, doneMessage + AppInfo.TOOL_NAME, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Information);
                 }
                 catch (Exception ex)
                 {
-                    ProjectData.SetProjectError(ex);
-                    var error = ex;
-                    ProjectData.ClearProjectError();
-                    MessageBox.Show(this, error.Message, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                    MessageBox.Show(this, ex.Message, AppInfo.TOOL_NAME, MessageBoxButtons.OK, MessageBoxIcon.Error);
                 }
 
                 // Runs whether the script succeeded or failed, because the catch above handles
