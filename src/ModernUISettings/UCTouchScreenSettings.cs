@@ -241,8 +241,7 @@ namespace ModernUISettings
 			// can overwrite it on Load.
 			Load += new EventHandler(UCTouchScreenSettings_Load);
 			registrySettings = new Module_Tweaks.MyCLSWindowsStoreTweak();
-			string text = App.ResourceStrings.GetString(10176);
-			savedMessage = text;
+			savedMessage = App.ResourceStrings.GetString(10176);
 			InitializeComponent();
 		}
 
@@ -405,20 +404,19 @@ namespace ModernUISettings
 			// localized when shown.
 			ApplyLanguage();
 			lblFriction.ForeColor = System.Drawing.Color.DimGray;
-			Module_Tweaks.MyCLSWindowsStoreTweak settings = registrySettings;
 			// Setting the switch fires ValueChanged, so grbTouch is enabled or disabled to match
 			// the stored flag before the user sees the page.
-			sbDisableTouch.Value = settings.DisableTouch;
+			sbDisableTouch.Value = registrySettings.DisableTouch;
 			// NumericUpDown throws ArgumentOutOfRangeException if the stored level is outside 0 to
 			// 64.
-			nudFriction.Value = new decimal(settings.Friction);
+			nudFriction.Value = new decimal(registrySettings.Friction);
 		}
 
 		private void ApplyLanguage()
 		{
 			// Chinese texts come from the designer resources, so no replacement is needed for that
 			// language.
-			if (Operators.CompareString(MultiLanguage.CurrentLanguage, MultiLanguage.LanguageType.Chinese.ToString(), TextCompare: false) == 0)
+			if (MultiLanguage.CurrentLanguage == MultiLanguage.LanguageType.Chinese.ToString())
 			{
 				return;
 			}
