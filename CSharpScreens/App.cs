@@ -15,7 +15,7 @@ namespace App
         public static bool blBackupAccount;
         public static bool blBackupEmail;
         public static bool blBackupPeople;
-        public static string strBackupUASPath;
+        public static string strLastBackupPath;
     }
 
     /// <summary>

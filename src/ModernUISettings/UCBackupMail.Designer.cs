@@ -201,7 +201,7 @@ namespace ModernUISettings
 			//lblTitle
 			//
 			this.lblTitle.AutoSize = true;
-			this.lblTitle.Font = new System.Drawing.Font("微軟正黑體", 15f, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, Conversions.ToByte(134));
+			this.lblTitle.Font = new System.Drawing.Font("微軟正黑體", 15f, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, 134);
 			this.lblTitle.ForeColor = System.Drawing.Color.Navy;
 			this.lblTitle.Location = new System.Drawing.Point(182, 46);
 			this.lblTitle.Name = "lblTitle";
@@ -229,7 +229,7 @@ namespace ModernUISettings
 			this.Controls.Add(this.btxBackupMail);
 			this.Controls.Add(this.btxRestoreMail);
 			this.Controls.Add(this.btxBack);
-			this.Font = new System.Drawing.Font("微軟正黑體", 10.5f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, Conversions.ToByte(134));
+			this.Font = new System.Drawing.Font("微軟正黑體", 10.5f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, 134);
 			this.Margin = new Padding(3, 5, 3, 5);
 			this.Name = "UCBackupMail";
 			this.Size = new System.Drawing.Size(768, 465);
@@ -271,19 +271,19 @@ namespace ModernUISettings
 		[System.Runtime.CompilerServices.AccessedThroughProperty("PictureBox1")]
 		private PictureBox _PictureBox1;
 
-		internal virtual DevComponents.DotNetBar.ButtonX btxBack { get { return _btxBack; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler value_1 = btxBack_Click; var value_2 = _btxBack; if (value_2 != null) value_2.Click -= value_1; _btxBack = value; value_2 = _btxBack; if (value_2 != null) value_2.Click += value_1; } }
-		internal virtual DevComponents.DotNetBar.ButtonX btxBackupMail { get { return _btxBackupMail; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler value_1 = btxBackupMail_Click; var value_2 = _btxBackupMail; if (value_2 != null) value_2.Click -= value_1; _btxBackupMail = value; value_2 = _btxBackupMail; if (value_2 != null) value_2.Click += value_1; } }
-		internal virtual DevComponents.DotNetBar.ButtonX btxRestoreMail { get { return _btxRestoreMail; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler value_1 = btxRestoreMail_Click; var value_2 = _btxRestoreMail; if (value_2 != null) value_2.Click -= value_1; _btxRestoreMail = value; value_2 = _btxRestoreMail; if (value_2 != null) value_2.Click += value_1; } }
+		internal virtual DevComponents.DotNetBar.ButtonX btxBack { get { return _btxBack; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler eventHandler = btxBack_Click; if (_btxBack != null) _btxBack.Click -= eventHandler; _btxBack = value; if (_btxBack != null) _btxBack.Click += eventHandler; } }
+		internal virtual DevComponents.DotNetBar.ButtonX btxBackupMail { get { return _btxBackupMail; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler eventHandler = btxBackupMail_Click; if (_btxBackupMail != null) _btxBackupMail.Click -= eventHandler; _btxBackupMail = value; if (_btxBackupMail != null) _btxBackupMail.Click += eventHandler; } }
+		internal virtual DevComponents.DotNetBar.ButtonX btxRestoreMail { get { return _btxRestoreMail; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler eventHandler = btxRestoreMail_Click; if (_btxRestoreMail != null) _btxRestoreMail.Click -= eventHandler; _btxRestoreMail = value; if (_btxRestoreMail != null) _btxRestoreMail.Click += eventHandler; } }
 		internal virtual FolderBrowserDialog FolderBrowserDialog1 { get { return _FolderBrowserDialog1; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { _FolderBrowserDialog1 = value; } }
 		internal virtual GroupBox grbBackupMail { get { return _grbBackupMail; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { _grbBackupMail = value; } }
 		internal virtual Label lblBackupStatus { get { return _lblBackupStatus; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { _lblBackupStatus = value; } }
 		internal virtual ProgressBar ProgressBar1 { get { return _ProgressBar1; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { _ProgressBar1 = value; } }
 		internal virtual Label lblBackupPeople { get { return _lblBackupPeople; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { _lblBackupPeople = value; } }
-		internal virtual DevComponents.DotNetBar.Controls.SwitchButton sbBackupPeople { get { return _sbBackupPeople; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler value_1 = sbBackupPeople_ValueChanged; var value_2 = _sbBackupPeople; if (value_2 != null) value_2.ValueChanged -= value_1; _sbBackupPeople = value; value_2 = _sbBackupPeople; if (value_2 != null) value_2.ValueChanged += value_1; } }
+		internal virtual DevComponents.DotNetBar.Controls.SwitchButton sbBackupPeople { get { return _sbBackupPeople; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler eventHandler = sbBackupPeople_ValueChanged; if (_sbBackupPeople != null) _sbBackupPeople.ValueChanged -= eventHandler; _sbBackupPeople = value; if (_sbBackupPeople != null) _sbBackupPeople.ValueChanged += eventHandler; } }
 		internal virtual Label lblBackupEmail { get { return _lblBackupEmail; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { _lblBackupEmail = value; } }
-		internal virtual DevComponents.DotNetBar.Controls.SwitchButton sbBackupEmail { get { return _sbBackupEmail; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler value_1 = sbBackupEmail_ValueChanged; var value_2 = _sbBackupEmail; if (value_2 != null) value_2.ValueChanged -= value_1; _sbBackupEmail = value; value_2 = _sbBackupEmail; if (value_2 != null) value_2.ValueChanged += value_1; } }
+		internal virtual DevComponents.DotNetBar.Controls.SwitchButton sbBackupEmail { get { return _sbBackupEmail; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler eventHandler = sbBackupEmail_ValueChanged; if (_sbBackupEmail != null) _sbBackupEmail.ValueChanged -= eventHandler; _sbBackupEmail = value; if (_sbBackupEmail != null) _sbBackupEmail.ValueChanged += eventHandler; } }
 		internal virtual Label lblBackupAccount { get { return _lblBackupAccount; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { _lblBackupAccount = value; } }
-		internal virtual DevComponents.DotNetBar.Controls.SwitchButton sbBackupAccount { get { return _sbBackupAccount; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler value_1 = sbBackupAccount_ValueChanged; var value_2 = _sbBackupAccount; if (value_2 != null) value_2.ValueChanged -= value_1; _sbBackupAccount = value; value_2 = _sbBackupAccount; if (value_2 != null) value_2.ValueChanged += value_1; } }
+		internal virtual DevComponents.DotNetBar.Controls.SwitchButton sbBackupAccount { get { return _sbBackupAccount; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { EventHandler eventHandler = sbBackupAccount_ValueChanged; if (_sbBackupAccount != null) _sbBackupAccount.ValueChanged -= eventHandler; _sbBackupAccount = value; if (_sbBackupAccount != null) _sbBackupAccount.ValueChanged += eventHandler; } }
 		internal virtual Label lblTitle { get { return _lblTitle; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { _lblTitle = value; } }
 		internal virtual PictureBox PictureBox1 { get { return _PictureBox1; } [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]set { _PictureBox1 = value; } }
 	}

@@ -4,31 +4,30 @@ using System.IO;
 using System.Windows.Forms;
 using W10MPCL;
 using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
 
 namespace ModernUISettings
 {
 	public partial class UCBackupMail
 	{
 		private string strBackupAccount;
-		private string strBackupOKp;
-		private string strBackupCavePath;
-		private string strBackupUASPath;
-		private string strBackupFolder;
-		private string strBackupMsgPath;
-		private string strRestoreMsgPath;
-		private string strRestoreMsgOKp;
+		private string strBackingUpMsg;
+		private string strBackupDoneMsg;
+		private string strBackupFinishedMsg;
+		private string strOpenFolderMsg;
+		private string strRestoreWarningMsg;
+		private string strRestoringMsg;
+		private string strRestoreDoneMsg;
 
 		public UCBackupMail()
 		{
 			Load += UCBackupMail_Load;
-			strBackupOKp = "OK!";
-			strBackupCavePath = @":\Users\Login";
-			strBackupUASPath = @":\Users\Login\Service";
-			strBackupFolder = @":\Users\Login\Events";
-			strBackupMsgPath = @"\AppData\Roaming\Mail";
-			strRestoreMsgPath = "回存信件資料";
-			strRestoreMsgOKp = "回存信件資料";
+			strBackingUpMsg = "OK!";
+			strBackupDoneMsg = @":\Users\Login";
+			strBackupFinishedMsg = @":\Users\Login\Service";
+			strOpenFolderMsg = @":\Users\Login\Events";
+			strRestoreWarningMsg = @"\AppData\Roaming\Mail";
+			strRestoringMsg = "回存信件資料";
+			strRestoreDoneMsg = "回存信件資料";
 			InitializeComponent();
 		}
 
@@ -48,7 +47,7 @@ namespace ModernUISettings
 			// backup and restore buttons are then disabled, and the folder checks below are skipped.
 			strBackupAccount = GetAccountPath();
 
-			if (Operators.CompareString(strBackupAccount, "", false) == 0)
+			if (strBackupAccount == "")
 			{
 				grbBackupMail.Enabled = false;
 				btxBackupMail.Enabled = false;
@@ -86,7 +85,7 @@ namespace ModernUISettings
 					string strMyBackupPath = strBackupPath + @"\信件備份 - " + Strings.Format(DateAndTime.Now, "yyyyMMdd HHmmss");
 					this.Cursor = Cursors.WaitCursor;
 					ProgressBar1.Visible = true;
-					lblBackupStatus.Text = strBackupOKp + "中...";
+					lblBackupStatus.Text = strBackingUpMsg + "中...";
 					// The copies run on the UI thread, so DoEvents is needed for the label and
 					// progress bar to repaint between steps.
 					Application.DoEvents();
@@ -111,13 +110,13 @@ namespace ModernUISettings
 					Application.DoEvents();
 					// Remembering this folder lets the restore dialog open on the most recent
 					// backup.
-					App.AppInfo.strBackupUASPath = strMyBackupPath;
+					App.AppInfo.strLastBackupPath = strMyBackupPath;
 					this.Cursor = Cursors.Default;
-					lblBackupStatus.Text = strBackupCavePath + "完成!";
+					lblBackupStatus.Text = strBackupDoneMsg + "完成!";
 					Application.DoEvents();
 					ProgressBar1.Visible = false;
 
-					if (MessageBox.Show(strBackupUASPath + "!" + Environment.NewLine + strBackupFolder + "??", App.AppInfo.strSystemName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) == DialogResult.Yes)
+					if (MessageBox.Show(strBackupFinishedMsg + "!" + Environment.NewLine + strOpenFolderMsg + "??", App.AppInfo.strSystemName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) == DialogResult.Yes)
 						Process.Start("Explorer", @"/e," + strMyBackupPath);
 				}
 				catch (Exception ex)
@@ -131,28 +130,28 @@ namespace ModernUISettings
 
 		private void btxRestoreMail_Click(System.Object sender, System.EventArgs e)
 		{
-			FolderBrowserDialog1.SelectedPath = App.AppInfo.strBackupUASPath;
+			FolderBrowserDialog1.SelectedPath = App.AppInfo.strLastBackupPath;
 			if (FolderBrowserDialog1.ShowDialog() == DialogResult.OK)
 			{
-				if (MessageBox.Show(strBackupMsgPath, App.AppInfo.strSystemName, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) != DialogResult.No)
+				if (MessageBox.Show(strRestoreWarningMsg, App.AppInfo.strSystemName, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) != DialogResult.No)
 				{
 					this.Cursor = Cursors.WaitCursor;
 					ProgressBar1.Visible = true;
 					ProgressBar1.Value = 0;
-					lblBackupStatus.Text = strRestoreMsgPath + "中...";
+					lblBackupStatus.Text = strRestoringMsg + "中...";
 					Application.DoEvents();
-					string status = strRestoreMsgOKp + "完成!";
+					string status = strRestoreDoneMsg + "完成!";
 					try
 					{
 						// Only top-level folders of the chosen path are checked. Names are
 						// compared case-insensitively against the three known data folders, and
 						// anything else is ignored.
-						string[] directories = (System.IO.Directory.GetDirectories(FolderBrowserDialog1.SelectedPath));
+						string[] directories = System.IO.Directory.GetDirectories(FolderBrowserDialog1.SelectedPath);
 						foreach (var strAllFolder in directories)
 						{
 							if (strAllFolder.ToLower().EndsWith("\\unistoredb") || strAllFolder.ToLower().EndsWith("\\people") || strAllFolder.ToLower().EndsWith("\\unistore"))
 							{
-								FileOperate.ShellCopy((strAllFolder), strBackupAccount, true, true);
+								FileOperate.ShellCopy(strAllFolder, strBackupAccount, true, true);
 								// Each matched folder adds 30, so at most three matches give 90.
 								// This stays within the bar's range of 0 to 100.
 								ProgressBar1.Value = ProgressBar1.Value + 30;
@@ -213,7 +212,7 @@ namespace ModernUISettings
 		{
 			// Translation runs only for languages other than zh_TW. It overwrites the default
 			// texts set in the constructor, so it must run after them.
-			if (Operators.CompareString(MultiLanguage.CurrentLanguage, MultiLanguage.LanguageType.zh_TW.ToString(), false) != 0)
+			if (MultiLanguage.CurrentLanguage != MultiLanguage.LanguageType.zh_TW.ToString())
 			{
 				MultiLanguage.ComponentUpdateLangText(lblTitle, 1554);
 				MultiLanguage.ComponentUpdateLangText(lblBackupAccount, 1555);
@@ -227,30 +226,30 @@ namespace ModernUISettings
 				MultiLanguage.ComponentUpdateLangText(btxRestoreMail, 116);
 				MultiLanguage.ComponentUpdateLangText(btxBackupMail, 115);
 
-				MultiLanguage.StringUpdateLangText(ref strBackupOKp, 1559);
-				MultiLanguage.StringUpdateLangText(ref strBackupCavePath, 1560);
-				MultiLanguage.StringUpdateLangText(ref strBackupUASPath, 1561);
-				MultiLanguage.StringUpdateLangText(ref strBackupFolder, 343);
-				MultiLanguage.StringUpdateLangText(ref strBackupMsgPath, 1562);
-				MultiLanguage.StringUpdateLangText(ref strRestoreMsgPath, 1563);
-				MultiLanguage.StringUpdateLangText(ref strRestoreMsgOKp, 1564);
+				MultiLanguage.StringUpdateLangText(ref strBackingUpMsg, 1559);
+				MultiLanguage.StringUpdateLangText(ref strBackupDoneMsg, 1560);
+				MultiLanguage.StringUpdateLangText(ref strBackupFinishedMsg, 1561);
+				MultiLanguage.StringUpdateLangText(ref strOpenFolderMsg, 343);
+				MultiLanguage.StringUpdateLangText(ref strRestoreWarningMsg, 1562);
+				MultiLanguage.StringUpdateLangText(ref strRestoringMsg, 1563);
+				MultiLanguage.StringUpdateLangText(ref strRestoreDoneMsg, 1564);
 			}
 		}
 
 		private string GetAccountPath()
 		{
-			string tempGetWindowsAccountPath = "";
+			string accountPath = "";
 			try
 			{
 				// The profile path is the first subfolder of the first subfolder under
 				// WER\ReportArchive. A missing folder or an empty listing throws and leaves the
 				// result empty.
-				tempGetWindowsAccountPath = System.IO.Directory.GetDirectories(System.IO.Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + @"\Microsoft\Windows\WER\ReportArchive")[0])[0];
+				accountPath = System.IO.Directory.GetDirectories(System.IO.Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + @"\Microsoft\Windows\WER\ReportArchive")[0])[0];
 			}
-			catch (Exception ex)
+			catch (Exception)
 			{
 			}
-			return tempGetWindowsAccountPath;
+			return accountPath;
 		}
 
 	}
